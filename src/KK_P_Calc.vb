@@ -281,7 +281,7 @@ L0:
             Next
             WkStr = WkStr & (CStr(UmH(I, 12)) & Space(2)).Substring(0, 2) & vbCrLf
         Next
-        WkStr = WkStr & RcCmt & vbCrLf
+        WkStr = WkStr & RcCmt
 
         Dim Wfname As String = D_dir & "User\" & Mid(RaceFname, 1, 18) & "_Udat.txt"
         ' FileMode.Create truncates any existing file before writing.
@@ -299,7 +299,8 @@ L0:
         Dim Wfname As String
 
         Wfname = D_dir & "User\お気に入り.txt"
-        If IO.File.Exists(Wfname) Then
+        ' Mono's File.Exists does not follow MONO_IOMAP, so it is asked with the platform's separator.
+        If IO.File.Exists(Wfname.Replace("\"c, IO.Path.DirectorySeparatorChar)) Then
             Using sr As New IO.StreamReader(Wfname, System.Text.Encoding.UTF8)
                 Do Until sr.EndOfStream
                     rC = rC + 1
