@@ -299,8 +299,7 @@ L0:
         Dim Wfname As String
 
         Wfname = D_dir & "User\お気に入り.txt"
-        ' Mono's File.Exists does not follow MONO_IOMAP, so it is asked with the platform's separator.
-        If IO.File.Exists(Wfname.Replace("\"c, IO.Path.DirectorySeparatorChar)) Then
+        If IO.File.Exists(Wfname) Then
             Using sr As New IO.StreamReader(Wfname, System.Text.Encoding.UTF8)
                 Do Until sr.EndOfStream
                     rC = rC + 1

@@ -3,7 +3,8 @@ Public Class Race表示
         Dim I As Integer
         Dim Args = My.Application.CommandLineArgs
         D_dir = Application.StartupPath
-        If 0 < Args.Count Then D_dir = Args(0)
+        ' 絶対パスにする: Mono の MONO_IOMAP は File.Exists では相対パスの \ を読み替えない
+        If 0 < Args.Count Then D_dir = IO.Path.GetFullPath(Args(0))
         If Not D_dir.EndsWith(IO.Path.DirectorySeparatorChar) Then D_dir = D_dir & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(D_dir & "User")
 

@@ -3,9 +3,9 @@
 Public Class RaceTests
     Private Const Sample As String = "20261215-05-11R-Sample"
 
-    ' 新しいデータフォルダ: 見本のレースと、あれば User\お気に入り.txt
+    ' 新しいデータフォルダ (相対パス): 見本のレースと、あれば User\お気に入り.txt
     Private Shared Function データ(ParamArray Okini() As String) As String
-        Dim Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName()) & IO.Path.DirectorySeparatorChar
+        Dim Dir As String = IO.Path.GetRandomFileName() & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(Dir)
         IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Sample & "_Rdat.txt"), Dir & Sample & "_Rdat.txt")
         If 0 < Okini.Length Then
@@ -48,7 +48,7 @@ Public Class RaceTests
     Public Sub 起動でお気に入りを新しい順に重複なく読む()
         Dim Dir = データ("20261201-05-11R-Older", Sample, "20261201-05-11R-Older")
         起動(Sub(F)
-               Assert.Equal(Dir, D_dir)
+               Assert.Equal(IO.Path.GetFullPath(Dir), D_dir)
                Assert.Equal({Sample, "20261201-05-11R-Older"}, F.お気に入り.Items.Cast(Of String)())
            End Sub, Dir)
     End Sub
@@ -131,14 +131,15 @@ Public Class RaceTests
         起動(Sub(F)
                RcCmt = "メモ"
                クリック(F.馬柱1, MouseButtons.Right, 10, 1.5 * Yb(4))
-               クリック(F.馬柱1, MouseButtons.Right, 10, 2.5 * Yb(4))
-               クリック(F.馬柱1, MouseButtons.Right, 10, 2.5 * Yb(4))
+               For I = 1 To 3
+                   クリック(F.馬柱1, MouseButtons.Right, 10, 2.5 * Yb(4))
+               Next
                クリック(F.個別1, MouseButtons.Left, wX(0, 3) + 3, Ys(3) + 100)
                Assert.Equal(3.0!, UmH(0, 12))
                Assert.Equal(hX(0, 1), Xs(1) + UmDP(0, 3, 12) * xScl)
                F.レース表示(Sample)
                Assert.Equal(2.0!, UmH(1, 1))
-               Assert.Equal(3.0!, UmH(2, 1))
+               Assert.Equal(0.0!, UmH(2, 1))
                Assert.Equal(3.0!, UmH(0, 12))
                Assert.Equal("メモ", RcCmt)
            End Sub, データ(), Sample)
