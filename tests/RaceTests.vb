@@ -136,7 +136,7 @@ Public Class RaceTests
                Next
                クリック(F.個別1, MouseButtons.Left, wX(0, 3) + 3, Ys(3) + 100)
                Assert.Equal(3.0!, UmH(0, 12))
-               Assert.Equal(hX(0, 1), Xs(1) + UmDP(0, 3, 12) * xScl)
+               Assert.Equal(Xs(1) + UmDP(0, 3, 12) * xScl, hX(0, 1))
                F.レース表示(Sample)
                Assert.Equal(2.0!, UmH(1, 1))
                Assert.Equal(0.0!, UmH(2, 1))
