@@ -481,7 +481,7 @@ L0:
                 ' kk is set only once a digit is seen, so "-" or "." alone returns 0.
                 If kk < 1 And IsNumeric(AChr) Then kk = 1
                 ' Takes the first run of digits and sign or point characters. For "abc12.5kg" the
-                ' result is 12.5.
+                ' result is 12.5; Val reads the number at the run's start, so "10-12" gives 10.
                 If IsNumeric(AChr) Or AChr = "." Or AChr = "," Or AChr = "-" Or AChr = "+" Then
                     AStr = AStr & AChr
                     kst = 1
@@ -493,7 +493,7 @@ L0:
                 I = I + 1
             Loop
             If 0 < kk And 0 < AStr.Length Then
-                rCode = CType(AStr, Single)
+                rCode = Val(AStr)
             End If
         End If
         Return rCode

@@ -48,6 +48,7 @@ Module KK_P_Plot
             If xMax < Yyy Then Yyy = xMax + 20
             L_Grp.FillEllipse(Brushes.Red, Yyy - 8, yMax / 2 - 8, 16, 16)
         End If
+        If 時刻.Image IsNot Nothing Then 時刻.Image.Dispose()
         時刻.Image = New Bitmap(Bmp2)
         Bmp2.Dispose()
         Bmp2 = Nothing
@@ -109,6 +110,7 @@ Module KK_P_Plot
         End If
         For ixx As Integer = UmSta To UmEnd
             Yyy = (ixx + 0.5) * Yb(4)
+            If 0 = ChN Then L_Grp.FillRectangle(myBrush(4), 0, UmNo * Yb(4), Xb(3), Yb(4))
             YC1 = Val(UmP(Un(ixx), 2)) - 1
             ' Only colours 0 and 1 are accepted from UmP(,2); anything else falls back to 0.
             If 0 > YC1 Or 1 < YC1 Then YC1 = 0
@@ -141,7 +143,6 @@ Module KK_P_Plot
                     L_Grp.DrawString(jN1, myFont(3), myBrush(X2n), 0, Yyy - dR(8))
                 End If
             End If
-            If 0 = ChN Then L_Grp.FillRectangle(myBrush(4), 0, UmNo * Yb(4), Xb(3), Yb(4))
             X2m = "　"
             If 1 < UmH(Un(ixx), 1) Then
                 X2m = "＊"
@@ -157,6 +158,7 @@ Module KK_P_Plot
                 L_Grp.FillRectangle(myBrush(5), Xb(2), Yyy - Yb(4) / 2 + 1, Xxx, Yb(4) - 2)
             End If
         Next
+        If InfoPlot.Image IsNot Nothing Then InfoPlot.Image.Dispose()
         InfoPlot.Image = New Bitmap(Bmp2)
         Bmp2.Dispose()
         Bmp2 = Nothing
@@ -383,6 +385,7 @@ Module KK_P_Plot
             End If
 
         End If
+        If InfoPlot.Image IsNot Nothing Then InfoPlot.Image.Dispose()
         InfoPlot.Image = New Bitmap(Bmp2)
         Bmp2.Dispose()
         Bmp2 = Nothing

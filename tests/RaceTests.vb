@@ -171,5 +171,8 @@ Public Class RaceTests
         Assert.Equal(-3.0!, NumChg("-3 頭"))
         Assert.Equal(0.0!, NumChg("kg"))
         Assert.Equal(0.0!, NumChg("-"))
+        ' 範囲や点の二つある数は初めの数
+        Assert.Equal(10.0!, NumChg("10-12頭"))
+        Assert.Equal(1.2!, NumChg("1.2.3"))
     End Sub
 End Class
