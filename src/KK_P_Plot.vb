@@ -13,7 +13,7 @@ Module KK_P_Plot
         ' time and noon is in minutes within one day.
         Dim NT As Date = Now.ToString("HH:mm:ss")
         Dim NT0 As Date = "#12:00:00#"
-        Dim NN As Long() = New Long(2) {}
+        Dim NN(2) As Long
         NN(0) = DateDiff("d", Now.ToString("yyyy\/MM\/dd"), RcDay)
         NN(1) = DateDiff("n", NT, Time1)
         NN(2) = DateDiff("n", NT, NT0)
