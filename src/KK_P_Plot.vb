@@ -31,22 +31,22 @@ Module KK_P_Plot
         Dim 時刻目盛() As Single = {120, -20, 0}
         時刻目盛(2) = (xMax - 1) / (時刻目盛(1) - 時刻目盛(0))
         ' x of minute 0 (post time); the blue fill runs from post time to the right edge.
-        Dim Yyy As Single = -時刻目盛(0) * 時刻目盛(2)
-        L_Grp.FillRectangle(Brushes.DodgerBlue, Yyy, 0, xMax - Yyy, yMax)
+        Dim Xxx As Single = -時刻目盛(0) * 時刻目盛(2)
+        L_Grp.FillRectangle(Brushes.DodgerBlue, Xxx, 0, xMax - Xxx, yMax)
         '現在時刻
         Dim NT() As Long
         For jT As Integer = 120 To 0 Step -30
-            Yyy = (jT - 時刻目盛(0)) * 時刻目盛(2)
-            L_Grp.DrawLine(Pens.LightGray, Yyy, 0, Yyy, yMax)
+            Xxx = (jT - 時刻目盛(0)) * 時刻目盛(2)
+            L_Grp.DrawLine(Pens.LightGray, Xxx, 0, Xxx, yMax)
         Next
         NT = 前後何分()
         If RcDay = Now.ToString("yyyy\/MM\/dd") Then
-            Yyy = (NT(1) - 時刻目盛(0)) * 時刻目盛(2)
-            If 0 > Yyy Then Yyy = 0
+            Xxx = (NT(1) - 時刻目盛(0)) * 時刻目盛(2)
+            If 0 > Xxx Then Xxx = 0
             ' Past the right edge the marker is pushed 20 pixels beyond it so it is not drawn;
             ' more than 120 minutes out is pinned to the left edge.
-            If xMax < Yyy Then Yyy = xMax + 20
-            L_Grp.FillEllipse(Brushes.Red, Yyy - 8, yMax / 2 - 8, 16, 16)
+            If xMax < Xxx Then Xxx = xMax + 20
+            L_Grp.FillEllipse(Brushes.Red, Xxx - 8, yMax / 2 - 8, 16, 16)
         End If
         If 時刻.Image IsNot Nothing Then 時刻.Image.Dispose()
         時刻.Image = New Bitmap(Bmp2)
