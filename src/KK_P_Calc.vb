@@ -10,7 +10,7 @@ Module KK_P_Calc
     Public OknirSu As Integer = 0
     '##### 表題出場馬関連 #####
     Public Umax As Integer           '馬の頭数
-    Public UmNo As Integer           '出走馬数
+    Public UmNo As Integer           '選択した馬の行
     Public UmP(,) As String       '馬データ
     Public UmDt(,) As String      '日付データ
     Public UmD(,) As Single   ' y軸、日付、開催場所、距離、馬場、連対タイム
